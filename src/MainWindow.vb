@@ -51,8 +51,8 @@ Public Class MainWindow
             End Try
             ' DownloadFile blocks the UI thread until each file is written. If a download fails,
             ' it throws before the success message.
-            My.Computer.Network.DownloadFile("https://cdn.altv.mp/client/stable/x64_win32/altv.exe", "C:\altV-Brivifen\stable\altv.exe")
-            My.Computer.Network.DownloadFile("https://raw.githubusercontent.com/example-dev/Brivifen.Launcher/master/CONFIG/stable/altv.cfg", "C:\altV-Brivifen\stable\altv.cfg")
+            My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/stable/x64_win32/altv.exe", "C:\altV-Brivifen\stable\altv.exe")
+            My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/stable/altv.cfg", "C:\altV-Brivifen\stable\altv.cfg")
             MsgBox("altV Stable Wurde Installiert.")
             Process.Start("explorer", "C:\altV-Brivifen\stable")
         End If
@@ -66,8 +66,8 @@ Public Class MainWindow
                 My.Computer.FileSystem.DeleteDirectory("C:\altV-Brivifen\dev", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Directory.CreateDirectory("C:\altV-Brivifen\dev")
             End Try
-            My.Computer.Network.DownloadFile("https://cdn.altv.mp/client/dev/x64_win32/altv.exe", "C:\altV-Brivifen\dev\altv.exe")
-            My.Computer.Network.DownloadFile("https://raw.githubusercontent.com/example-dev/Brivifen.Launcher/master/CONFIG/dev/altv.cfg", "C:\altV-Brivifen\dev\altv.cfg")
+            My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/dev/x64_win32/altv.exe", "C:\altV-Brivifen\dev\altv.exe")
+            My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/dev/altv.cfg", "C:\altV-Brivifen\dev\altv.cfg")
             MsgBox("altV DEV Wurde Installiert.")
         End If
 
