@@ -14,14 +14,16 @@ Public Class LauncherTests
     Shared ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(LauncherTests).Assembly.Location), "../../../.."))
     Shared ReadOnly RepositoryServer As String = Serve(Root)
     Shared ReadOnly Settings As Global.Brivifen.Launcher.My.MySettings = Global.Brivifen.Launcher.My.MySettings.Default
-    ReadOnly ExplorerLog As String = Path.GetTempFileName()
+    ReadOnly Work As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    ReadOnly ExplorerLog As String = Path.Combine(Work, "explorer.log")
     ReadOnly Window As New MainWindow()
 
-    Public Sub New()
-        Dim work = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(work)
-        Directory.SetCurrentDirectory(work)
+    Shared Sub New()
         Environment.SetEnvironmentVariable("PATH", Path.Combine(Root, "stubs") & ":" & Environment.GetEnvironmentVariable("PATH"))
+    End Sub
+
+    Public Sub New()
+        Directory.SetCurrentDirectory(Work)
         Environment.SetEnvironmentVariable("EXPLORER_LOG", ExplorerLog)
         Settings("ClientServerUrl") = RepositoryServer & "stubs/"
         Settings("RepositoryUrl") = RepositoryServer
@@ -32,6 +34,7 @@ Public Class LauncherTests
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             f.Close()
         Next
+        Directory.Delete(Work, True)
     End Sub
 
     <Fact>
@@ -85,8 +88,7 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub CheckUpdateComparesWithPublishedVersion()
-        Dim published = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
-        Directory.CreateDirectory(published)
+        Dim published = Directory.CreateDirectory(Path.Combine(Work, "published")).FullName
         File.WriteAllText(Path.Combine(published, "version.txt"), "1.2.0.0" & vbLf)
         Settings("RepositoryUrl") = Serve(published)
         Window.ToolStripStatusLabel3.PerformClick()
@@ -125,7 +127,8 @@ Public Class LauncherTests
     ' The folder the Explorer stand-in was asked to open; it runs on its own, so wait for it.
     Private Function ExplorerOpened() As String
         For i = 1 To 100
-            If New FileInfo(ExplorerLog).Length > 0 Then Return File.ReadAllText(ExplorerLog)
+            Dim opened = If(File.Exists(ExplorerLog), File.ReadAllText(ExplorerLog), "")
+            If opened <> "" Then Return opened
             Threading.Thread.Sleep(50)
         Next
         Return ""
