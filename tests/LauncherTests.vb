@@ -141,6 +141,7 @@ Public Class LauncherTests
         Dim port = CType(listener.LocalEndpoint, IPEndPoint).Port
         listener.Stop()
         Dim server = Process.Start(New ProcessStartInfo("python3", $"-m http.server {port} --bind 127.0.0.1 --directory ""{folder}""") With {.UseShellExecute = False, .RedirectStandardError = True})
+        server.BeginErrorReadLine() ' drains the request log, so a full pipe never stalls the server
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() server.Kill()
         For i = 1 To 100
             Try
