@@ -50,9 +50,15 @@ Public Class MainWindow
                 Directory.CreateDirectory("C:\altV-Brivifen\stable")
             End Try
             ' DownloadFile blocks the UI thread until each file is written. If a download fails,
-            ' it throws before the success message.
-            My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/stable/x64_win32/altv.exe", "C:\altV-Brivifen\stable\altv.exe")
-            My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/stable/altv.cfg", "C:\altV-Brivifen\stable\altv.cfg")
+            ' the folder is removed again, so that a later install can repeat it.
+            Try
+                My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/stable/x64_win32/altv.exe", "C:\altV-Brivifen\stable\altv.exe")
+                My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/stable/altv.cfg", "C:\altV-Brivifen\stable\altv.cfg")
+            Catch ex As Exception
+                Directory.Delete("C:\altV-Brivifen\stable", True)
+                MsgBox("altV Stable konnte nicht installiert werden: " & ex.Message)
+                Exit Sub
+            End Try
             MsgBox("altV Stable Wurde Installiert.")
             Process.Start("explorer", "C:\altV-Brivifen\stable")
         End If
@@ -66,8 +72,14 @@ Public Class MainWindow
                 My.Computer.FileSystem.DeleteDirectory("C:\altV-Brivifen\dev", FileIO.DeleteDirectoryOption.DeleteAllContents)
                 Directory.CreateDirectory("C:\altV-Brivifen\dev")
             End Try
-            My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/dev/x64_win32/altv.exe", "C:\altV-Brivifen\dev\altv.exe")
-            My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/dev/altv.cfg", "C:\altV-Brivifen\dev\altv.cfg")
+            Try
+                My.Computer.Network.DownloadFile(My.Settings.ClientServerUrl & "client/dev/x64_win32/altv.exe", "C:\altV-Brivifen\dev\altv.exe")
+                My.Computer.Network.DownloadFile(My.Settings.RepositoryUrl & "CONFIG/dev/altv.cfg", "C:\altV-Brivifen\dev\altv.cfg")
+            Catch ex As Exception
+                Directory.Delete("C:\altV-Brivifen\dev", True)
+                MsgBox("altV Dev konnte nicht installiert werden: " & ex.Message)
+                Exit Sub
+            End Try
             MsgBox("altV DEV Wurde Installiert.")
         End If
 
@@ -103,8 +115,12 @@ Public Class MainWindow
             info.FileName = "altv.exe"
             info.Verb = "runas"
 
-            ' If the user declines the elevation prompt, Process.Start throws.
-            Process.Start(info)
+            ' If the user declines the elevation prompt, Process.Start throws ERROR_CANCELLED (1223)
+            ' and nothing is started.
+            Try
+                Process.Start(info)
+            Catch ex As ComponentModel.Win32Exception When ex.NativeErrorCode = 1223
+            End Try
         Else
             MsgBox("altV Stable nicht gefunden. Bitte starte die Installation.")
         End If
@@ -118,7 +134,10 @@ Public Class MainWindow
             info.FileName = "altv.exe"
             info.Verb = "runas"
 
-            Process.Start(info)
+            Try
+                Process.Start(info)
+            Catch ex As ComponentModel.Win32Exception When ex.NativeErrorCode = 1223
+            End Try
         Else
             MsgBox("altV Dev nicht gefunden. Bitte starte die Installation.")
         End If

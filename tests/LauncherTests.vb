@@ -51,6 +51,12 @@ Public Class LauncherTests
 
     <Fact>
     Public Sub InstallDownloadsClientAndConfigOnce()
+        Settings("ClientServerUrl") = RepositoryServer ' serves no client/: the first download fails
+        Assert.StartsWith("altV Stable konnte nicht installiert werden: ", Click(Window.Button1).Single())
+        Assert.StartsWith("altV Dev konnte nicht installiert werden: ", Click(Window.Button6).Single())
+        Assert.False(Directory.Exists("C:\altV-Brivifen\stable") OrElse Directory.Exists("C:\altV-Brivifen\dev"))
+        Settings("ClientServerUrl") = RepositoryServer & "stubs/"
+
         Assert.Equal({"altV Stable Wurde Installiert."}, Click(Window.Button1))
         Assert.Equal(File.ReadAllText(Path.Combine(Root, "stubs/client/stable/x64_win32/altv.exe")), File.ReadAllText("C:\altV-Brivifen\stable\altv.exe"))
         Assert.Equal("branch: stable", File.ReadAllText("C:\altV-Brivifen\stable\altv.cfg").Trim())
